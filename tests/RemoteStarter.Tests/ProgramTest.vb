@@ -73,5 +73,6 @@ Public MustInherit Class ProgramTest
         For Each open As Form In Application.OpenForms.Cast(Of Form)().ToList()
             open.Close()
         Next
+        Directory.Delete(Temp, True)
     End Sub
 End Class
