@@ -78,7 +78,7 @@ Partial Public Class FormPingTest
 
         ' The host is read again on every tick, so an edit in the main form applies from the next
         ' ping.
-        target_hostname = FormRemoteStarter.ComboBoxTargetAddress.Text
+        target_hostname = Trim(FormRemoteStarter.ComboBoxTargetAddress.Text)
 
         Try
 

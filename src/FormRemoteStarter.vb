@@ -221,7 +221,7 @@ Public Class FormRemoteStarter
 
         'パラメータ生成
         'ターゲット設定
-        paramstring = paramstring + "/v:" + ComboBoxTargetAddress.Text + " "
+        paramstring = paramstring + "/v:" + Trim(ComboBoxTargetAddress.Text) + " "
         If RTrim(LTrim(ComboBoxTargetAddress.Text)) = String.Empty Then
             MsgBox("接続先を指定してください。", MsgBoxStyle.Exclamation)
             GoTo iniSave
@@ -386,7 +386,7 @@ iniSave:
         End Try
 
 
-        paramstring = "-config " + VNCFile + " " + ComboBoxTargetAddress.Text
+        paramstring = "-config " + Chr(34) + VNCFile + Chr(34) + " " + Trim(ComboBoxTargetAddress.Text)
 
         'パラメータ生成
         '途中まで一緒
@@ -522,7 +522,7 @@ iniSave:
     Private Sub ButtonSMB_Click(sender As Object, e As EventArgs) Handles ButtonSMB.Click
         Dim paramstring As String = String.Empty
         'パラメータ生成
-        paramstring = "\\" + ComboBoxTargetAddress.Text
+        paramstring = "\\" + Trim(ComboBoxTargetAddress.Text)
 
         If RTrim(LTrim(ComboBoxTargetAddress.Text)) = String.Empty Then
             MsgBox("接続先を指定してください。", MsgBoxStyle.Exclamation)

@@ -9,6 +9,16 @@ Public Class LaunchTests
         Return form
     End Function
 
+    ''' <summary>
+    ''' The arguments that the tests' viewer beside the program was started with, once it has
+    ''' written them down.
+    ''' </summary>
+    Private Function ViewerArguments() As String()
+        Dim args = Path.Combine(Temp, "vncviewer.args")
+        Assert.True(Threading.SpinWait.SpinUntil(Function() File.Exists(args), 10000))
+        Return File.ReadAllLines(args)
+    End Function
+
     <Fact>
     Public Sub RdpWritesOneLinePerOptionAndListsTheAddressFirst()
         Dim form = StartWith("host-r")
@@ -52,6 +62,7 @@ Public Class LaunchTests
         form.CheckBoxVNCAutoSpeed.Checked = True
         Assert.Empty(Click(form.ButtonVNC))
         Assert.Equal({"[options]", "JapKeyboard=1", "autoDetect=1"}, ReadTemp("RemoteStarter.vnc"))
+        Assert.Equal({"-normalcursor", "-nostatus", "-disablesponsor", "-config", Temp & "\RemoteStarter.vnc", "host-v"}, ViewerArguments())
         Assert.Equal("host-v", form.ComboBoxTargetAddress.Items(0))
     End Sub
 
@@ -64,6 +75,7 @@ Public Class LaunchTests
         Assert.Empty(Click(form.ButtonVNC))
         Assert.Equal("1", form.TextBoxVNCScalingTop.Text)
         Assert.Equal("2x", form.TextBoxVNCScalingBottom.Text)
+        Assert.Equal({"-scale", "1/2"}, ViewerArguments().Take(2))
     End Sub
 
     <Fact>

@@ -2,13 +2,13 @@ Imports System.IO
 Imports System.Reflection
 
 ''' <summary>
-''' Each test gets a TEMP folder of its own and starts the program as its start does; what is
-''' still open is closed after the test.
+''' Each test gets a TEMP folder of its own, whose path holds a space as a user profile's may,
+''' and starts the program as its start does; what is still open is closed after the test.
 ''' </summary>
 Public MustInherit Class ProgramTest
     Implements IDisposable
 
-    Protected ReadOnly Temp As String = Path.Combine(Path.GetTempPath(), "RemoteStarter.Tests", Guid.NewGuid().ToString("N"))
+    Protected ReadOnly Temp As String = Path.Combine(Path.GetTempPath(), "RemoteStarter Tests", Guid.NewGuid().ToString("N"))
     Protected ReadOnly Ini As String = Path.Combine(Temp, "RemoteStarter.ini")
 
     Protected Sub New()
