@@ -152,7 +152,7 @@ Partial Public Class FormPingTest
 
     End Sub
 
-    Private Sub Button1_Click(sender As System.Object, e As System.EventArgs) Handles ButtonClose.Click
+    Private Sub ButtonClose_Click(sender As System.Object, e As System.EventArgs) Handles ButtonClose.Click
 
         ' The timer is stopped first so no tick runs while the form closes.
         TimerPingTest.Enabled = False

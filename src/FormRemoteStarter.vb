@@ -484,7 +484,7 @@ iniSave:
             ComboBoxTargetAddress.SelectAll()
         End If
     End Sub
-    Private Sub ButtonStart_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ButtonRDP.KeyPress
+    Private Sub ButtonRDP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ButtonRDP.KeyPress
         Dim keyCode As Integer
         keyCode = Asc(e.KeyChar)
         If Asc(e.KeyChar) = 13 Then
