@@ -269,8 +269,8 @@ Public Class FormRemoteStarter
             GoTo iniSave
         End If
         '接続速度設定
-        Dim [ctype] As Integer = ComboBoxConnectionType.SelectedIndex
-        If [ctype] >= 0 And [ctype] <= 5 Then
+        Dim connectionType As Integer = ComboBoxConnectionType.SelectedIndex
+        If connectionType >= 0 And connectionType <= 5 Then
             ' Indexes 0 to 5 map to RDP connection types 1 to 6, so LAN (index 5) writes 6. With
             ' no selection (-1), 2 is written.
             intFlag = Gen_WriteRDP("connection type", (ComboBoxConnectionType.SelectedIndex + 1).ToString, "i")
@@ -472,8 +472,6 @@ iniSave:
 
 
     Private Sub ComboBoxTargetAddress_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ComboBoxTargetAddress.KeyPress
-        Dim keyCode As Integer
-        keyCode = Asc(e.KeyChar)
         ' Enter is swallowed here and moves focus to the RDP button instead.
         If Asc(e.KeyChar) = 13 Then
             e.Handled = True
@@ -485,8 +483,6 @@ iniSave:
         End If
     End Sub
     Private Sub ButtonRDP_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles ButtonRDP.KeyPress
-        Dim keyCode As Integer
-        keyCode = Asc(e.KeyChar)
         If Asc(e.KeyChar) = 13 Then
             e.Handled = True
         End If
