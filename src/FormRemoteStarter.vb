@@ -255,7 +255,7 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("smart sizing", "0", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         'オーディオ設定
@@ -265,7 +265,7 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("audiomode", "2", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         '接続速度設定
@@ -277,7 +277,7 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("connection type", "2", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         '圧縮転送設定
@@ -286,7 +286,7 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("compression", "0", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         '壁紙設定
@@ -296,7 +296,7 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("disable wallpaper", "1", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         '自動再接続設定
@@ -305,7 +305,7 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("autoreconnection enabled", "0", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         'ビットマップキャッシュ
@@ -314,7 +314,7 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("bitmapcachepersistenable", "0", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         'CredSSP有効化
@@ -323,7 +323,7 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("enablecredsspsupport", "0", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         'プリンタリダイレクト
@@ -332,14 +332,14 @@ Public Class FormRemoteStarter
         Else
             intFlag = Gen_WriteRDP("redirectprinters", "0", "i")
         End If
-        If intFlag <> 0 Then
+        If intFlag <> SUCCESS Then
             GoTo iniSave
         End If
         '実行
-        paramstring = Chr(34) + RDPFile + Chr(34) + " " + paramstring
+        paramstring = ControlChars.Quote + RDPFile + ControlChars.Quote + " " + paramstring
         intFlag = Gen_Exec("mstsc", paramstring)
         'ウインドウ最小化
-        If (intFlag = 0) And CheckBoxMinimize.Checked Then
+        If (intFlag = SUCCESS) And CheckBoxMinimize.Checked Then
             Me.WindowState = FormWindowState.Minimized
         End If
         'iniファイル保存
@@ -386,7 +386,7 @@ iniSave:
         End Try
 
 
-        paramstring = "-config " + Chr(34) + VNCFile + Chr(34) + " " + Trim(ComboBoxTargetAddress.Text)
+        paramstring = "-config " + ControlChars.Quote + VNCFile + ControlChars.Quote + " " + Trim(ComboBoxTargetAddress.Text)
 
         'パラメータ生成
         '途中まで一緒
@@ -432,7 +432,7 @@ iniSave:
         End If
 
         '実行
-        If (Gen_Exec(VNCPath, paramstring) = 0) And CheckBoxMinimize.Checked Then
+        If (Gen_Exec(VNCPath, paramstring) = SUCCESS) And CheckBoxMinimize.Checked Then
             Me.WindowState = FormWindowState.Minimized
         End If
 
@@ -461,7 +461,7 @@ iniSave:
     Private Function Gen_WriteRDP(ByVal FuncName As String, ByVal FuncFlag As String, ByVal FuncType As String) As Integer
         Try
             Dim sw As New System.IO.StreamWriter(RDPFile, True, System.Text.Encoding.GetEncoding("shift_jis"))
-            sw.Write(FuncName + ":" + FuncType + ":" + FuncFlag + Chr(13) + Chr(10))
+            sw.Write(FuncName + ":" + FuncType + ":" + FuncFlag + vbCrLf)
             sw.Close()
         Catch ex As Exception
             MsgBox(ex.Message.ToString + vbCrLf + ex.StackTrace.ToString, MsgBoxStyle.Exclamation, System.Reflection.MethodBase.GetCurrentMethod().Name)
