@@ -417,13 +417,13 @@ iniSave:
         If CheckBoxVNCScaling.Checked Then
             ' Non-digits are stripped, so "2x" becomes "2". An empty result falls back to 1, and
             ' the box is reset to show it.
-            Dim sr As Regex = New Regex("[^\d]")
-            Dim scaleTop As String = sr.Replace(TextBoxVNCScalingTop.Text, "")
+            Dim nonDigits As Regex = New Regex("[^\d]")
+            Dim scaleTop As String = nonDigits.Replace(TextBoxVNCScalingTop.Text, "")
             If Trim(scaleTop) = "" Then
                 scaleTop = "1"
                 TextBoxVNCScalingTop.Text = "1"
             End If
-            Dim scaleBottom As String = sr.Replace(TextBoxVNCScalingBottom.Text, "")
+            Dim scaleBottom As String = nonDigits.Replace(TextBoxVNCScalingBottom.Text, "")
             If Trim(scaleBottom) = "" Then
                 scaleBottom = "1"
                 TextBoxVNCScalingBottom.Text = "1"
